@@ -1,0 +1,2 @@
+Public Class SplitMerge
+End Class
