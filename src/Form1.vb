@@ -334,13 +334,14 @@ Partial Friend Class Form1
 
     End Sub
 
-    Dim entryListItem As ListViewItem
-    Dim expenseItem2222 As ListViewItem.ListViewSubItem
     ''' <summary>
     ''' Runs on the worker thread, not the UI thread. It adds the file's row, tags the status cell
     ''' with the worker number, then does the whole split synchronously.
     ''' </summary>
     Friend Sub uppdateraInterface(ByVal vilkentag As Integer, ByVal e As System.ComponentModel.DoWorkEventArgs, ByVal chunk As Integer, ByVal outputpath As String)
+        ' Each worker keeps its own row, so a file's result never lands on another file's row.
+        Dim entryListItem As ListViewItem
+        Dim expenseItem2222 As ListViewItem.ListViewSubItem
         ' Turns off the WinForms check that would otherwise throw InvalidOperationException when
         ' this thread touches ListView1.
         CheckForIllegalCrossThreadCalls = False
