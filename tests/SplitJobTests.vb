@@ -1,0 +1,68 @@
+Public Class SplitJobTests
+    Private ReadOnly _Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+
+    ' Fills the form as a user would, clicks Start and pumps messages until the run has ended.
+    Private Function RunSplit(ByVal files As String(), ByVal outputFolder As String) As ListView
+        Dim frm As New Form1
+        frm.Show()
+        frm.ListBox1.Items.AddRange(files)
+        frm.txtOutputFolder.Text = outputFolder
+        frm.txtChunkSize.Text = "1"
+        frm.cmdStart.PerformClick()
+        Assert.False(frm.GroupBox1.Enabled)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(60)
+        Do Until frm.GroupBox1.Enabled OrElse DateTime.Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(frm.GroupBox1.Enabled, "the run did not end")
+        Return frm.ListView1
+    End Function
+
+    Private Function MakeSource(ByVal name As String, ByVal size As Integer) As Byte()
+        Dim data(size - 1) As Byte
+        For i As Integer = 0 To size - 1
+            data(i) = CByte(i Mod 251)
+        Next
+        Directory.CreateDirectory(_Folder)
+        File.WriteAllBytes(Path.Combine(_Folder, name), data)
+        Return data
+    End Function
+
+    <Fact>
+    Public Sub SplitsIntoNumberedPiecesAndRefusesAFileSmallerThanOnePiece()
+        Dim data As Byte() = MakeSource("song.mp3", 2621440 + 123)
+        MakeSource("small.mp3", 100)
+        Dim output As String = Path.Combine(_Folder, "out")
+
+        Dim rows As ListView = RunSplit({Path.Combine(_Folder, "song.mp3"), Path.Combine(_Folder, "small.mp3")}, output)
+
+        Dim first As Byte() = File.ReadAllBytes(Path.Combine(output, "song-001.mp3"))
+        Dim second As Byte() = File.ReadAllBytes(Path.Combine(output, "song-002.mp3"))
+        Dim third As Byte() = File.ReadAllBytes(Path.Combine(output, "song-003.mp3"))
+        Assert.Equal(1048576, first.Length)
+        Assert.Equal(1048576, second.Length)
+        Assert.Equal(data, first.Concat(second).Concat(third).ToArray())
+        Assert.False(File.Exists(Path.Combine(output, "song-004.mp3")))
+        Assert.Empty(Directory.GetFiles(output, "small*"))
+
+        Assert.Equal(2, rows.Items.Count)
+        For Each row As ListViewItem In rows.Items
+            If row.Text.EndsWith("song.mp3") Then
+                Assert.Equal("OK", row.SubItems(2).Text)
+            Else
+                Assert.Equal("ERRORFilesize lesser than chunksize", row.SubItems(2).Text)
+            End If
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub WritesThePiecesBesideTheSourceWithoutAnOutputFolder()
+        MakeSource("song.mp3", 1048576 + 10)
+
+        RunSplit({Path.Combine(_Folder, "song.mp3")}, "")
+
+        Assert.Equal(1048576, New FileInfo(Path.Combine(_Folder, "song-001.mp3")).Length)
+        Assert.Equal(10, New FileInfo(Path.Combine(_Folder, "song-002.mp3")).Length)
+    End Sub
+End Class
