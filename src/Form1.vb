@@ -46,7 +46,8 @@ Partial Friend Class Form1
     Public Event FileMergeCompleted(ByVal ErrorMessage As String)
     Public Event UpdateProgress(ByVal Progress As Double)
     Private _FileName As String
-    Private _fileext As String
+    ' Each worker thread holds its own extension, so files split at the same time keep theirs.
+    <ThreadStatic()> Private Shared _fileext As String
     Private _ChunkSize As Integer
     Private _Error As String
     Private _OutPutPath As String
@@ -345,12 +346,17 @@ Partial Friend Class Form1
         ' Turns off the WinForms check that would otherwise throw InvalidOperationException when
         ' this thread touches ListView1.
         CheckForIllegalCrossThreadCalls = False
-        ' The row text is the full path that was passed to RunWorkerAsync.
-        entryListItem = (ListView1.Items.Add(e.Argument.ToString)) 'EN RAD INFÖR FILNAMNET
-        expenseItem2222 = entryListItem.SubItems.Add("Processing") 'sätter in processing
-        ' The ProgressChanged handlers compare this tag with their own worker number and update
-        ' the first row that matches.
-        expenseItem2222.Tag = vilkentag
+        ' The row text is the full path that was passed to RunWorkerAsync. The row gets its status
+        ' cell and that cell's tag before it is listed, and one worker at a time lists its row, so
+        ' no handler meets a row without them.
+        SyncLock ListView1
+            entryListItem = New ListViewItem(e.Argument.ToString) 'EN RAD INFÖR FILNAMNET
+            expenseItem2222 = entryListItem.SubItems.Add("Processing") 'sätter in processing
+            ' The ProgressChanged handlers compare this tag with their own worker number and update
+            ' the first row that matches.
+            expenseItem2222.Tag = vilkentag
+            ListView1.Items.Add(entryListItem)
+        End SyncLock
         Dim retur_värde As String
         retur_värde = (uppdateraInterfaceextra(vilkentag, e.Argument.ToString, chunk, outputpath))
         ' Any result containing "ok" counts as success. Anything else is written into the third

@@ -1,3 +1,4 @@
+<Collection("Forms")>
 Public Class SplitJobTests
     Private ReadOnly _Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
@@ -30,12 +31,17 @@ Public Class SplitJobTests
     End Function
 
     <Fact>
-    Public Sub SplitsIntoNumberedPiecesAndRefusesAFileSmallerThanOnePiece()
+    Public Sub SplitsTwentyFiveFilesIntoPiecesNamedAfterTheirOwnFile()
         Dim data As Byte() = MakeSource("song.mp3", 2621440 + 123)
-        MakeSource("small.mp3", 100)
+        Dim clip As Byte() = MakeSource("clip.wav", 1572864 + 45)
+        Dim files As New List(Of String) From {Path.Combine(_Folder, "song.mp3"), Path.Combine(_Folder, "clip.wav")}
+        For i As Integer = 1 To 23
+            MakeSource("small" & i & ".mp3", 100)
+            files.Add(Path.Combine(_Folder, "small" & i & ".mp3"))
+        Next
         Dim output As String = Path.Combine(_Folder, "out")
 
-        Dim rows As ListView = RunSplit({Path.Combine(_Folder, "song.mp3"), Path.Combine(_Folder, "small.mp3")}, output)
+        Dim rows As ListView = RunSplit(files.ToArray(), output)
 
         Dim first As Byte() = File.ReadAllBytes(Path.Combine(output, "song-001.mp3"))
         Dim second As Byte() = File.ReadAllBytes(Path.Combine(output, "song-002.mp3"))
@@ -44,11 +50,14 @@ Public Class SplitJobTests
         Assert.Equal(1048576, second.Length)
         Assert.Equal(data, first.Concat(second).Concat(third).ToArray())
         Assert.False(File.Exists(Path.Combine(output, "song-004.mp3")))
+        Assert.Equal(clip, File.ReadAllBytes(Path.Combine(output, "clip-001.wav")).Concat(File.ReadAllBytes(Path.Combine(output, "clip-002.wav"))).ToArray())
         Assert.Empty(Directory.GetFiles(output, "small*"))
+        Assert.Empty(Directory.GetFiles(output, "clip.wav-*"))
+        Assert.Empty(Directory.GetFiles(output, "song.mp3-*"))
 
-        Assert.Equal(2, rows.Items.Count)
+        Assert.Equal(25, rows.Items.Count)
         For Each row As ListViewItem In rows.Items
-            If row.Text.EndsWith("song.mp3") Then
+            If row.Text.EndsWith("song.mp3") OrElse row.Text.EndsWith("clip.wav") Then
                 Assert.Equal("OK", row.SubItems(2).Text)
             Else
                 Assert.Equal("ERRORFilesize lesser than chunksize", row.SubItems(2).Text)
