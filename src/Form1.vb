@@ -158,6 +158,16 @@ Partial Friend Class Form1
         ElseIf ListBox1.Items.Count = 0 Then
             Exit Sub
         End If
+        ' Megabytes are turned into bytes, e.g. "10" gives 10485760 and "1.5" gives 1572864. Text
+        ' that is not a number throws in CDbl. A value of 2048 or more passes Int32.MaxValue, so
+        ' CInt throws OverflowException. Either is shown and the run does not start, so no state
+        ' has changed yet.
+        Try
+            txtChunkSizes = CInt(CDbl(txtChunkSize.Text) * 1024 * 1024)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
+            Exit Sub
+        End Try
         ' Rows are rebuilt for each run. Each ProgressChanged handler finds its row by the worker
         ' number stored in the Tag of SubItems(1).
         ListView1.Items.Clear()
@@ -196,10 +206,6 @@ Partial Friend Class Form1
         ' Each worker reads txtOutputFolder.Text when it begins. Disabling the group keeps the
         ' folder, the size and the file list fixed until the whole run ends.
         GroupBox1.Enabled = False
-        ' Megabytes are turned into bytes, e.g. "10" gives 10485760 and "1.5" gives 1572864. Text
-        ' that is not a number throws in CDbl. A value of 2048 or more passes Int32.MaxValue, so
-        ' CInt throws OverflowException. Both happen before any worker starts.
-        txtChunkSizes = CInt(CDbl(txtChunkSize.Text) * 1024 * 1024)
         ' The loop variable is the class field _FileName, so after the loop that field holds the
         ' last listed path.
         For Each _FileName In ListBox1.Items
@@ -280,7 +286,7 @@ Partial Friend Class Form1
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Try
-            If backgroundThread.IsAlive Then
+            If backgroundThread IsNot Nothing AndAlso backgroundThread.IsAlive Then
                 backgroundThread.Abort()
             End If
             Processing = False
@@ -326,8 +332,10 @@ Partial Friend Class Form1
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
         Try
             If Processing = True Then
-                ShowDialog()
+                ' The close is refused first, because ShowDialog throws on this shown form and the
+                ' Catch skips every line after it.
                 e.Cancel = True
+                ShowDialog()
 
             End If
         Catch ex As Exception
@@ -359,9 +367,9 @@ Partial Friend Class Form1
         End SyncLock
         Dim retur_värde As String
         retur_värde = (uppdateraInterfaceextra(vilkentag, e.Argument.ToString, chunk, outputpath))
-        ' Any result containing "ok" counts as success. Anything else is written into the third
+        ' Only the exact result "ok" counts as success. Anything else is written into the third
         ' column, Result, on a red background.
-        If retur_värde.Contains("ok") Then
+        If retur_värde = "ok" Then
 
         Else
             Dim failsubitem As ListViewItem.ListViewSubItem
@@ -468,9 +476,8 @@ Partial Friend Class Form1
                 ' 17 each.
                 _ProgressStep = 100 / _FullChunks
                 ' Leaves the remainder, e.g. 35 MB - 3 x 10 MB = 5 MB. The product is computed as
-                ' Integer, so full pieces that total 2 GiB or more throw OverflowException, and
-                ' the Catch returns that text.
-                _FileLeft = _FileLeft - ((_FullChunks * _chunsizee))
+                ' Long, so full pieces that total 2 GiB or more do not overflow.
+                _FileLeft = _FileLeft - ((CLng(_FullChunks) * _chunsizee))
 
 
                 ' With no output folder given, the pieces are written next to the source file.
@@ -489,9 +496,9 @@ Partial Friend Class Form1
                     ' Every occurrence of the extension is removed and the extension is then
                     ' appended after the number. For example "song.mp3" becomes "song.mp3-001",
                     ' then "song-001", then "song-001.mp3". A source with no extension leaves
-                    ' fileext empty, and String.Replace throws ArgumentException on an empty
-                    ' search string.
-                    _NewFileName = _NewFileName.Replace(fileext, "")
+                    ' fileext empty, which String.Replace does not take, so such pieces are only
+                    ' numbered, e.g. "notes-001".
+                    If fileext <> "" Then _NewFileName = _NewFileName.Replace(fileext, "")
                     lastdot = _NewFileName.Length
                     _NewFileName = _NewFileName.Insert(lastdot, fileext)
 
@@ -601,7 +608,7 @@ Partial Friend Class Form1
                 ' the next number. In the 35 MB example it is piece 004 with 5 MB.
                 If _FileLeft > 0 Then
                     _NewFileName = (outputpath & "\" & _BaseFileName & "-" & Format(_ChunkLoop, "000"))
-                    _NewFileName = _NewFileName.Replace(fileext, "")
+                    If fileext <> "" Then _NewFileName = _NewFileName.Replace(fileext, "")
                     lastdot = _NewFileName.Length
                     _NewFileName = _NewFileName.Insert(lastdot, fileext)
 
@@ -702,7 +709,7 @@ Partial Friend Class Form1
                 ' The source is closed before the optional delete, because a file still open here
                 ' cannot be deleted.
                 _FileStream.Close()
-                If DeleteFileAfterSplit Then File.Delete(FileName)
+                If DeleteFileAfterSplit Then File.Delete(_SourceFileName)
                 _Error = ""
             End If ' If _Error = ""
 
@@ -714,6 +721,9 @@ Partial Friend Class Form1
             _Error = ex.ToString
             Return ex.ToString
         Finally
+            ' An early return or an exception still releases the source and any open piece.
+            If _NewFileStream IsNot Nothing Then _NewFileStream.Close()
+            If _FileStream IsNot Nothing Then _FileStream.Close()
             _BinaryWriter = Nothing
             _NewFileStream = Nothing
             _BinaryReader = Nothing

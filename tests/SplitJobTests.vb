@@ -1,17 +1,26 @@
 <Collection("Forms")>
 Public Class SplitJobTests
+    Implements IDisposable
     Private ReadOnly _Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Directory.Exists(_Folder) Then Directory.Delete(_Folder, True)
+    End Sub
+
     ' Fills the form as a user would, clicks Start and pumps messages until the run has ended.
-    Private Function RunSplit(ByVal files As String(), ByVal outputFolder As String) As ListView
+    Private Function RunSplit(ByVal files As String(), ByVal outputFolder As String, Optional ByVal deleteAfterSplit As Boolean = False) As ListView
         Dim frm As New Form1
         frm.Show()
         frm.ListBox1.Items.AddRange(files)
         frm.txtOutputFolder.Text = outputFolder
         frm.txtChunkSize.Text = "1"
+        frm.DeleteFileAfterSplit = deleteAfterSplit
         frm.cmdStart.PerformClick()
         Assert.False(frm.GroupBox1.Enabled)
-        Dim deadline As DateTime = DateTime.Now.AddSeconds(60)
+        ' Closing the window while files are split is refused.
+        frm.Close()
+        Assert.False(frm.IsDisposed)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(120)
         Do Until frm.GroupBox1.Enabled OrElse DateTime.Now > deadline
             Application.DoEvents()
             Threading.Thread.Sleep(20)
@@ -73,5 +82,59 @@ Public Class SplitJobTests
 
         Assert.Equal(1048576, New FileInfo(Path.Combine(_Folder, "song-001.mp3")).Length)
         Assert.Equal(10, New FileInfo(Path.Combine(_Folder, "song-002.mp3")).Length)
+    End Sub
+
+    <Fact>
+    Public Sub SplitsASourceOf2GiBAndMore()
+        Directory.CreateDirectory(_Folder)
+        Using big As New FileStream(Path.Combine(_Folder, "big.mp3"), FileMode.Create)
+            big.SetLength(2147483648L + 10)
+        End Using
+
+        Dim rows As ListView = RunSplit({Path.Combine(_Folder, "big.mp3")}, "")
+
+        Assert.Equal("OK", rows.Items(0).SubItems(2).Text)
+        Assert.Equal(1048576, New FileInfo(Path.Combine(_Folder, "big-2048.mp3")).Length)
+        Assert.Equal(10, New FileInfo(Path.Combine(_Folder, "big-2049.mp3")).Length)
+    End Sub
+
+    <Fact>
+    Public Sub DeletesOnlyTheSourcesThatWereSplit()
+        MakeSource("song.mp3", 1048576 + 10)
+        MakeSource("small.mp3", 100)
+
+        RunSplit({Path.Combine(_Folder, "song.mp3"), Path.Combine(_Folder, "small.mp3")}, "", True)
+
+        Assert.False(File.Exists(Path.Combine(_Folder, "song.mp3")))
+        Assert.True(File.Exists(Path.Combine(_Folder, "song-002.mp3")))
+        Assert.True(File.Exists(Path.Combine(_Folder, "small.mp3")))
+    End Sub
+
+    <Fact>
+    Public Sub RefusesAChunkSizeThatIsNoNumberOrOf2048MBAndLeavesTheFormFree()
+        For Each size As String In {"abc", "2048"}
+            Dim frm As New Form1
+            frm.Show()
+            frm.ListBox1.Items.Add(Path.Combine(_Folder, "song.mp3"))
+            frm.txtChunkSize.Text = size
+            ' Closes the message box that the click shows.
+            Dim shown As Boolean = False
+            Dim closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub()
+                                        For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                                            shown = True
+                                            box.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            frm.cmdStart.PerformClick()
+            closer.Stop()
+
+            Assert.True(shown)
+            Assert.True(frm.GroupBox1.Enabled)
+            Assert.False(frm.Processing)
+            frm.cmdExit.PerformClick()
+            Assert.True(frm.IsDisposed)
+        Next
     End Sub
 End Class
