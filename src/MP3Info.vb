@@ -17,49 +17,52 @@ Public Class MP3Info
                                             FileAccess.Read, FileShare.ReadWrite)
         Dim MP3Reader As New BinaryReader(MP3FileStream)
         Dim Buffer() As Byte
+        Try
 
-        'Where? at the End and 128 Byte before that is the area needed
-        MP3FileStream.Seek(-128, System.IO.SeekOrigin.End)
+            'Where? at the End and 128 Byte before that is the area needed
+            MP3FileStream.Seek(-128, System.IO.SeekOrigin.End)
 
-        'First 3 Bytes are read - it should be "TAG"
-        If MP3Info.ByteToString(MP3Reader.ReadBytes(3)).ToUpper() = "TAG" Then
-            'Tag found
+            'First 3 Bytes are read - it should be "TAG"
+            If MP3Info.ByteToString(MP3Reader.ReadBytes(3)).ToUpper() = "TAG" Then
+                'Tag found
 
-            'Proceed by assigning the name of the Tag Version 1
-            ID3v1Info.TagAvailable = True
+                'Proceed by assigning the name of the Tag Version 1
+                ID3v1Info.TagAvailable = True
 
-            With ID3v1Info
-                'Various Parameters of the MP3 File are found out by read function
-                .Title = MP3Info.ByteToString(MP3Reader.ReadBytes(30)).Replace(vbNullChar, "")
-                .Artist = MP3Info.ByteToString(MP3Reader.ReadBytes(30)).Replace(vbNullChar, "")
-                .Album = MP3Info.ByteToString(MP3Reader.ReadBytes(30)).Replace(vbNullChar, "")
-                .Year = MP3Info.ByteToString(MP3Reader.ReadBytes(4)).Replace(vbNullChar, "")
+                With ID3v1Info
+                    'Various Parameters of the MP3 File are found out by read function
+                    .Title = MP3Info.ByteToString(MP3Reader.ReadBytes(30)).Replace(vbNullChar, "")
+                    .Artist = MP3Info.ByteToString(MP3Reader.ReadBytes(30)).Replace(vbNullChar, "")
+                    .Album = MP3Info.ByteToString(MP3Reader.ReadBytes(30)).Replace(vbNullChar, "")
+                    .Year = MP3Info.ByteToString(MP3Reader.ReadBytes(4)).Replace(vbNullChar, "")
 
-                'Try to read a Version 1.1 Tag or a normal 1 Tag
-                Buffer = MP3Reader.ReadBytes(30)
+                    'Try to read a Version 1.1 Tag or a normal 1 Tag
+                    Buffer = MP3Reader.ReadBytes(30)
 
-                'More like a Version 1.1 Tag
-                If Buffer(28) = 0 And Buffer(29) <> 0 Then
-                    ' A zero at byte 28 followed by a nonzero byte 29 marks version 1.1, with a
-                    ' 28-byte comment and the track in byte 29. Track 0 therefore reads back as
-                    ' version 1.0.
-                    .TagVersion = ID3V1.ID3Version.ID3V11
-                    .Comment = MP3Info.ByteToString(Buffer, 0, 28).Replace(vbNullChar, "")
-                    .Track = Buffer(29)
-                    'Any other case means version 1.0
-                Else
-                    .TagVersion = ID3V1.ID3Version.ID3V10
-                    .Comment = MP3Info.ByteToString(Buffer).Replace(vbNullChar, "")
-                    .Track = 0
-                End If
+                    'More like a Version 1.1 Tag
+                    If Buffer(28) = 0 And Buffer(29) <> 0 Then
+                        ' A zero at byte 28 followed by a nonzero byte 29 marks version 1.1, with a
+                        ' 28-byte comment and the track in byte 29. Track 0 therefore reads back as
+                        ' version 1.0.
+                        .TagVersion = ID3V1.ID3Version.ID3V11
+                        .Comment = MP3Info.ByteToString(Buffer, 0, 28).Replace(vbNullChar, "")
+                        .Track = Buffer(29)
+                        'Any other case means version 1.0
+                    Else
+                        .TagVersion = ID3V1.ID3Version.ID3V10
+                        .Comment = MP3Info.ByteToString(Buffer).Replace(vbNullChar, "")
+                        .Track = 0
+                    End If
 
-                ' The genre is the final byte, at file offset -1.
-                .Genre = MP3Reader.ReadByte()
-            End With
-        End If
+                    ' The genre is the final byte, at file offset -1.
+                    .Genre = MP3Reader.ReadByte()
+                End With
+            End If
 
-        MP3Reader.Close()
-        MP3FileStream.Close()
+        Finally
+            MP3Reader.Close()
+            MP3FileStream.Close()
+        End Try
 
         Return ID3v1Info
     End Function
@@ -73,57 +76,59 @@ Public Class MP3Info
                                             FileAccess.ReadWrite, FileShare.ReadWrite)
         Dim MP3Reader As New BinaryReader(MP3FileStream)
         Dim MP3Writer As BinaryWriter
-        'Seek the tag 
-        'Sometimes file may have ID3V2 Tag and 
-        'it might interfere with ID3V1 Tag. 
-        'So seeking the Bytes and goes backward so that we can enter 
-        'the exact place of the ID3V1 Tag if and then 
-        'it writes over the Tag to modify it. 
-        MP3FileStream.Seek(-128, System.IO.SeekOrigin.End)
+        Try
+            'Seek the tag 
+            'Sometimes file may have ID3V2 Tag and 
+            'it might interfere with ID3V1 Tag. 
+            'So seeking the Bytes and goes backward so that we can enter 
+            'the exact place of the ID3V1 Tag if and then 
+            'it writes over the Tag to modify it. 
+            MP3FileStream.Seek(-128, System.IO.SeekOrigin.End)
 
-        If MP3Info.ByteToString(MP3Reader.ReadBytes(3)).ToUpper() = "TAG" Then
-            ' Step back over "TAG" so writing starts at the first tag byte.
-            MP3FileStream.Seek(-3, System.IO.SeekOrigin.Current)
-        Else
-            MP3FileStream.Seek(0, System.IO.SeekOrigin.End)
-        End If
+            If MP3Info.ByteToString(MP3Reader.ReadBytes(3)).ToUpper() = "TAG" Then
+                ' Step back over "TAG" so writing starts at the first tag byte.
+                MP3FileStream.Seek(-3, System.IO.SeekOrigin.Current)
+            Else
+                MP3FileStream.Seek(0, System.IO.SeekOrigin.End)
+            End If
 
-        'The Reader is replaced by a new Writer
-        MP3Writer = New BinaryWriter(MP3FileStream)
+            'The Reader is replaced by a new Writer
+            MP3Writer = New BinaryWriter(MP3FileStream)
 
-        'The MP3File stream is sent to the Writer
-        'As needed the MP3 File settings will be changed to exact size 
+            'The MP3File stream is sent to the Writer
+            'As needed the MP3 File settings will be changed to exact size 
 
-        MP3Writer.Write("TAG".ToCharArray())
-        ' Each value must fit its field in single-byte characters. PadRight never shortens, and
-        ' BinaryWriter encodes chars as UTF-8, so longer or non-ASCII text shifts every later
-        ' field.
-        MP3Writer.Write(Tag.Title.PadRight(30, vbNullChar).ToCharArray())
-        MP3Writer.Write(Tag.Artist.PadRight(30, vbNullChar).ToCharArray())
-        MP3Writer.Write(Tag.Album.PadRight(30, vbNullChar).ToCharArray())
-        MP3Writer.Write(Tag.Year.PadRight(4, vbNullChar).ToCharArray())
-        'Now is the time to check if the Tag that will be written is Version 1 or Version 1.1
-        'Byte 28 and 29 can t be filled the same time anymore
-        Select Case Tag.TagVersion
-            Case ID3V1.ID3Version.ID3V10
-                'Version 1 Tag so
-                'Write as long as string lenght reached 30
-                MP3Writer.Write(Tag.Comment.PadRight(30, vbNullChar).ToCharArray())
-            Case ID3V1.ID3Version.ID3V11
-                'Version 1.1
-                'Write comment has long as is 28 but the 29th Byte will be zero which is important
-                MP3Writer.Write(Tag.Comment.PadRight(28, vbNullChar).ToCharArray())
-                MP3Writer.Write(CType(vbNullChar, Char))
-                MP3Writer.Write(CType(Tag.Track, Byte))
-        End Select
+            MP3Writer.Write("TAG".ToCharArray())
+            ' Each value is encoded with the code page that ByteToString reads back, padded, and cut
+            ' to its field's size in bytes, so longer text never shifts a later field.
+            MP3Writer.Write(Encoding.Default.GetBytes(Tag.Title.PadRight(30, vbNullChar)), 0, 30)
+            MP3Writer.Write(Encoding.Default.GetBytes(Tag.Artist.PadRight(30, vbNullChar)), 0, 30)
+            MP3Writer.Write(Encoding.Default.GetBytes(Tag.Album.PadRight(30, vbNullChar)), 0, 30)
+            MP3Writer.Write(Encoding.Default.GetBytes(Tag.Year.PadRight(4, vbNullChar)), 0, 4)
+            'Now is the time to check if the Tag that will be written is Version 1 or Version 1.1
+            'Byte 28 and 29 can t be filled the same time anymore
+            Select Case Tag.TagVersion
+                Case ID3V1.ID3Version.ID3V10
+                    'Version 1 Tag so
+                    'Write as long as string lenght reached 30
+                    MP3Writer.Write(Encoding.Default.GetBytes(Tag.Comment.PadRight(30, vbNullChar)), 0, 30)
+                Case ID3V1.ID3Version.ID3V11
+                    'Version 1.1
+                    'Write comment has long as is 28 but the 29th Byte will be zero which is important
+                    MP3Writer.Write(Encoding.Default.GetBytes(Tag.Comment.PadRight(28, vbNullChar)), 0, 28)
+                    MP3Writer.Write(CType(vbNullChar, Char))
+                    MP3Writer.Write(CType(Tag.Track, Byte))
+            End Select
 
-        'Finally the Genre
-        MP3Writer.Write(CType(Tag.Genre, Byte))
-        MP3Writer.Flush()
+            'Finally the Genre
+            MP3Writer.Write(CType(Tag.Genre, Byte))
+            MP3Writer.Flush()
 
-        'Free the writer and the reader
-        MP3Writer.Close()
-        MP3Reader.Close()
+            'Free the writer and the reader
+            MP3Writer.Close()
+        Finally
+            MP3Reader.Close()
+        End Try
     End Sub
     'The Minor point is that the bytes that are taken as inputs are meant to be Text and not as Unicode or Some Other method of Encoding
 

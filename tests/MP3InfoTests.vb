@@ -33,6 +33,14 @@ Public Class MP3InfoTests
         MP3Info.SetID3v1Tag(tag, name)
         Assert.Equal(1128, New FileInfo(name).Length)
         Assert.Equal("Other", MP3Info.GetID3v1Tag(name).Title)
+
+        ' A title longer than its field is cut to 30 bytes, and the fields after it stay in place.
+        tag.Title = New String("t"c, 35)
+        MP3Info.SetID3v1Tag(tag, name)
+        Assert.Equal(1128, New FileInfo(name).Length)
+        back = MP3Info.GetID3v1Tag(name)
+        Assert.Equal({New String("t"c, 30), "Artist", "Album", "1999", "Comment"}, {back.Title, back.Artist, back.Album, back.Year, back.Comment})
+        Assert.Equal(CByte(7), back.Track)
     End Sub
 
     <Fact>
