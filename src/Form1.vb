@@ -31,7 +31,7 @@ Partial Friend Class Form1
     Private Shared _Progress25 As Double
     Public Processing As Boolean
     Private backgroundThread As System.Threading.Thread
-    Public txtChunkSizes As Integer
+    Public ChunkSizeBytes As Integer
 
     Public Sub New()
 
@@ -163,7 +163,7 @@ Partial Friend Class Form1
         ' CInt throws OverflowException. Either is shown and the run does not start, so no state
         ' has changed yet.
         Try
-            txtChunkSizes = CInt(CDbl(txtChunkSize.Text) * 1024 * 1024)
+            ChunkSizeBytes = CInt(CDbl(txtChunkSize.Text) * 1024 * 1024)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly)
             Exit Sub
@@ -310,9 +310,9 @@ Partial Friend Class Form1
         Dim FileTempName As String
         Dim i As Integer
         If dlg.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim asa As String() = dlg.FileNames
-            For i = 0 To asa.Length - 1
-                FileTempName = asa(i)
+            Dim selectedFiles As String() = dlg.FileNames
+            For i = 0 To selectedFiles.Length - 1
+                FileTempName = selectedFiles(i)
                 ListBox1.Items.Add(FileTempName)
             Next
             Label3.Text = "Files selected: " & ListBox1.Items.Count
@@ -350,7 +350,7 @@ Partial Friend Class Form1
     Friend Sub uppdateraInterface(ByVal vilkentag As Integer, ByVal e As System.ComponentModel.DoWorkEventArgs, ByVal chunk As Integer, ByVal outputpath As String)
         ' Each worker keeps its own row, so a file's result never lands on another file's row.
         Dim entryListItem As ListViewItem
-        Dim expenseItem2222 As ListViewItem.ListViewSubItem
+        Dim statusSubItem As ListViewItem.ListViewSubItem
         ' Turns off the WinForms check that would otherwise throw InvalidOperationException when
         ' this thread touches ListView1.
         CheckForIllegalCrossThreadCalls = False
@@ -359,10 +359,10 @@ Partial Friend Class Form1
         ' no handler meets a row without them.
         SyncLock ListView1
             entryListItem = New ListViewItem(e.Argument.ToString) 'EN RAD INFÖR FILNAMNET
-            expenseItem2222 = entryListItem.SubItems.Add("Processing") 'sätter in processing
+            statusSubItem = entryListItem.SubItems.Add("Processing") 'sätter in processing
             ' The ProgressChanged handlers compare this tag with their own worker number and update
             ' the first row that matches.
-            expenseItem2222.Tag = vilkentag
+            statusSubItem.Tag = vilkentag
             ListView1.Items.Add(entryListItem)
         End SyncLock
         Dim retur_värde As String
@@ -423,11 +423,11 @@ Partial Friend Class Form1
     End Function
 
     ''' <summary>
-    ''' Splits file e into pieces of _chunsizee bytes in outputpath. Returns "ok" on success, text
-    ''' starting with "ERROR" when the file fits in one piece, or the exception text. Progress goes
-    ''' out through the BackgroundWorker whose number is vilkentag.
+    ''' Splits file _SourceFileName into pieces of _ChunkSizeBytes bytes in outputpath. Returns "ok"
+    ''' on success, text starting with "ERROR" when the file fits in one piece, or the exception
+    ''' text. Progress goes out through the BackgroundWorker whose number is vilkentag.
     ''' </summary>
-    Public Function uppdateraInterfaceextra(ByVal vilkentag As Integer, ByVal e As String, ByVal _chunsizee As Integer, ByVal outputpath As String) As String
+    Public Function uppdateraInterfaceextra(ByVal vilkentag As Integer, ByVal _SourceFileName As String, ByVal _ChunkSizeBytes As Integer, ByVal outputpath As String) As String
         Dim _BinaryReader As BinaryReader
         Dim _buffer As Byte() = New Byte(-1) {}
         Dim _BinaryWriter As BinaryWriter
@@ -439,16 +439,14 @@ Partial Friend Class Form1
         Dim _NewFileName As String
         Dim _NewFileStream As FileStream
         Dim _ProgressStep As Double
-        Dim _SourceFileName As String
         Dim _NewFilePosition As Long
         Dim _BaseFileName As String
         Dim lastdot As Integer
         Try
             _Error = ""
-            _SourceFileName = e
             ' The source is opened for reading only. This constructor lets other readers share the
             ' file, so the same path can be open in two workers at once.
-            _FileStream = New FileStream(e, FileMode.Open, FileAccess.Read)
+            _FileStream = New FileStream(_SourceFileName, FileMode.Open, FileAccess.Read)
             _BinaryReader = New BinaryReader(_FileStream)
             _FileLeft = FileSize(_SourceFileName)
 
@@ -460,7 +458,7 @@ Partial Friend Class Form1
 
             ' A file no larger than one piece is not split, e.g. exactly 10 MB with a 10 MB size.
             ' An empty file always ends here.
-            If _FileLeft <= _chunsizee Then
+            If _FileLeft <= _ChunkSizeBytes Then
                 Return "ERRORFilesize lesser than chunksize"
             End If
 
@@ -470,14 +468,14 @@ Partial Friend Class Form1
                 ' Worked example: a 35 MB file in 10 MB pieces gives 3 full pieces. A chunk size
                 ' of 0 makes the division Infinity, and CShort then throws OverflowException. More
                 ' than 32767 pieces also overflows the Short.
-                _FullChunks = CShort(Math.Floor(_FileLeft / _chunsizee))
+                _FullChunks = CShort(Math.Floor(_FileLeft / _ChunkSizeBytes))
                 ' Each full piece adds this share of 100. ReportProgress takes an Integer, so the
                 ' share is rounded when passed, e.g. 3 pieces report 33 each and 6 pieces report
                 ' 17 each.
                 _ProgressStep = 100 / _FullChunks
                 ' Leaves the remainder, e.g. 35 MB - 3 x 10 MB = 5 MB. The product is computed as
                 ' Long, so full pieces that total 2 GiB or more do not overflow.
-                _FileLeft = _FileLeft - ((CLng(_FullChunks) * _chunsizee))
+                _FileLeft = _FileLeft - ((CLng(_FullChunks) * _ChunkSizeBytes))
 
 
                 ' With no output folder given, the pieces are written next to the source file.
@@ -502,8 +500,8 @@ Partial Friend Class Form1
                     lastdot = _NewFileName.Length
                     _NewFileName = _NewFileName.Insert(lastdot, fileext)
 
-                    ReDim _buffer(_chunsizee - 1)
-                    _BinaryReader.Read(_buffer, 0, _chunsizee)
+                    ReDim _buffer(_ChunkSizeBytes - 1)
+                    _BinaryReader.Read(_buffer, 0, _ChunkSizeBytes)
                     _NewFilePosition = _BinaryReader.BaseStream.Seek(0, SeekOrigin.Current)
                     ' An older piece with the same name is replaced, so running the split again
                     ' overwrites its earlier output.
@@ -1546,129 +1544,129 @@ Partial Friend Class Form1
         RunningBGListBox2.Items.Add("1")
         ' The chunk size and output folder are read now, at the start of each worker, not when the
         ' run began.
-        uppdateraInterface(1, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(1, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("2")
-        uppdateraInterface(2, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(2, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker3_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("3")
-        uppdateraInterface(3, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(3, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker4_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("4")
-        uppdateraInterface(4, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(4, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker5_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker5.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("5")
-        uppdateraInterface(5, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(5, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker6_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker6.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("6")
-        uppdateraInterface(6, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(6, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker7_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker7.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("7")
-        uppdateraInterface(7, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(7, e, ChunkSizeBytes, txtOutputFolder.Text)
 
     End Sub
     Private Sub BackgroundWorker8_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker8.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("8")
-        uppdateraInterface(8, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(8, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker9_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker9.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("9")
-        uppdateraInterface(9, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(9, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker10_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker10.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("10")
-        uppdateraInterface(10, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(10, e, ChunkSizeBytes, txtOutputFolder.Text)
 
     End Sub
     Private Sub BackgroundWorker11_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker11.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("11")
-        uppdateraInterface(11, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(11, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker12_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker12.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("12")
-        uppdateraInterface(12, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(12, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker13_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker13.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("13")
-        uppdateraInterface(13, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(13, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker14_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker14.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("14")
-        uppdateraInterface(14, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(14, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker15_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker15.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("15")
-        uppdateraInterface(15, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(15, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker16_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker16.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("16")
-        uppdateraInterface(16, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(16, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker17_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker17.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("17")
-        uppdateraInterface(17, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(17, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker18_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker18.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("18")
-        uppdateraInterface(18, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(18, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker19_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker19.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("19")
-        uppdateraInterface(19, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(19, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker20_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker20.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("20")
-        uppdateraInterface(20, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(20, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker21_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker21.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("21")
-        uppdateraInterface(21, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(21, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker22_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker22.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("22")
-        uppdateraInterface(22, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(22, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker23_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker23.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("23")
-        uppdateraInterface(23, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(23, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker24_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker24.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("24")
-        uppdateraInterface(24, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(24, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
     Private Sub BackgroundWorker25_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker25.DoWork
         CheckForIllegalCrossThreadCalls = False
         RunningBGListBox2.Items.Add("25")
-        uppdateraInterface(25, e, txtChunkSizes, txtOutputFolder.Text)
+        uppdateraInterface(25, e, ChunkSizeBytes, txtOutputFolder.Text)
     End Sub
 
     ''' <summary>
