@@ -307,13 +307,11 @@ Partial Friend Class Form1
         dlg.FilterIndex = 1
         dlg.Filter = "MP3 Files(*.mp3)|*.mp3|" & _
         "All Files(*.*)|*.*"
-        Dim FileTempName As String
         Dim i As Integer
         If dlg.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Dim selectedFiles As String() = dlg.FileNames
             For i = 0 To selectedFiles.Length - 1
-                FileTempName = selectedFiles(i)
-                ListBox1.Items.Add(FileTempName)
+                ListBox1.Items.Add(selectedFiles(i))
             Next
             Label3.Text = "Files selected: " & ListBox1.Items.Count
         End If
@@ -366,14 +364,14 @@ Partial Friend Class Form1
             ListView1.Items.Add(entryListItem)
         End SyncLock
         Dim retur_värde As String
-        retur_värde = (uppdateraInterfaceextra(vilkentag, e.Argument.ToString, chunk, outputpath))
+        retur_värde = uppdateraInterfaceextra(vilkentag, e.Argument.ToString, chunk, outputpath)
         ' Only the exact result "ok" counts as success. Anything else is written into the third
         ' column, Result, on a red background.
         If retur_värde = "ok" Then
 
         Else
             Dim failsubitem As ListViewItem.ListViewSubItem
-            failsubitem = entryListItem.SubItems.Add(retur_värde.ToString)
+            failsubitem = entryListItem.SubItems.Add(retur_värde)
             failsubitem.BackColor = Color.Red
         End If
     End Sub
@@ -429,7 +427,7 @@ Partial Friend Class Form1
     ''' </summary>
     Public Function uppdateraInterfaceextra(ByVal vilkentag As Integer, ByVal _SourceFileName As String, ByVal _ChunkSizeBytes As Integer, ByVal outputpath As String) As String
         Dim _BinaryReader As BinaryReader
-        Dim _buffer As Byte() = New Byte(-1) {}
+        Dim _buffer As Byte()
         Dim _BinaryWriter As BinaryWriter
         Dim _FileLeft As Long
         Dim _FullChunks As Short
@@ -441,7 +439,6 @@ Partial Friend Class Form1
         Dim _ProgressStep As Double
         Dim _NewFilePosition As Long
         Dim _BaseFileName As String
-        Dim lastdot As Integer
         Try
             _Error = ""
             ' The source is opened for reading only. This constructor lets other readers share the
@@ -452,8 +449,7 @@ Partial Friend Class Form1
 
             _BaseFileName = FileBaseName(_SourceFileName)
             If Not File.Exists(_SourceFileName) Then
-                Dim sdee = _Error = "File " + Me.FileName + " doesn't exist"
-                Return sdee
+                Return _Error = "File " + Me.FileName + " doesn't exist"
             End If
 
             ' A file no larger than one piece is not split, e.g. exactly 10 MB with a 10 MB size.
@@ -475,7 +471,7 @@ Partial Friend Class Form1
                 _ProgressStep = 100 / _FullChunks
                 ' Leaves the remainder, e.g. 35 MB - 3 x 10 MB = 5 MB. The product is computed as
                 ' Long, so full pieces that total 2 GiB or more do not overflow.
-                _FileLeft = _FileLeft - ((CLng(_FullChunks) * _ChunkSizeBytes))
+                _FileLeft = _FileLeft - CLng(_FullChunks) * _ChunkSizeBytes
 
 
                 ' With no output folder given, the pieces are written next to the source file.
@@ -497,8 +493,7 @@ Partial Friend Class Form1
                     ' fileext empty, which String.Replace does not take, so such pieces are only
                     ' numbered, e.g. "notes-001".
                     If fileext <> "" Then _NewFileName = _NewFileName.Replace(fileext, "")
-                    lastdot = _NewFileName.Length
-                    _NewFileName = _NewFileName.Insert(lastdot, fileext)
+                    _NewFileName &= fileext
 
                     ReDim _buffer(_ChunkSizeBytes - 1)
                     _BinaryReader.Read(_buffer, 0, _ChunkSizeBytes)
@@ -607,8 +602,7 @@ Partial Friend Class Form1
                 If _FileLeft > 0 Then
                     _NewFileName = (outputpath & "\" & _BaseFileName & "-" & Format(_ChunkLoop, "000"))
                     If fileext <> "" Then _NewFileName = _NewFileName.Replace(fileext, "")
-                    lastdot = _NewFileName.Length
-                    _NewFileName = _NewFileName.Insert(lastdot, fileext)
+                    _NewFileName &= fileext
 
                     ' The remainder is always smaller than one piece, so it fits in an Integer
                     ' buffer.
@@ -1780,8 +1774,6 @@ Partial Friend Class Form1
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' yesno is True, so the second Case is the connected case.
-        Dim yesno As Boolean = True
         connstat = connstatus.CheckForInternetConnection
         Select Case connstat
             Case False
@@ -1789,7 +1781,7 @@ Partial Friend Class Form1
                 ListView1.Columns.Add("File", 350)
                 ListView1.Columns.Add("Status", 70)
                 ListView1.Columns.Add("Result", 58)
-            Case yesno
+            Case True
                 cmdCancel.Enabled = False
                 ListView1.Columns.Add("File", 350)
                 ListView1.Columns.Add("Status", 70)
@@ -1818,7 +1810,6 @@ Partial Friend Class Form1
     ''' tick fires is not counted.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim yesno As Boolean = True
         If RunningBGListBox2.Items.Count = 0 Then
             CheckForIllegalCrossThreadCalls = False
             Processing = False
@@ -1829,7 +1820,7 @@ Partial Friend Class Form1
             ' When online, the About page is loaded again and shown once all splits have finished.
             Select Case connstat
                 Case False
-                Case yesno
+                Case True
                     WebBrowser1.ScriptErrorsSuppressed = True
                     WebBrowser1.Navigate("garretra.wordpress.com")
                     WebBrowser1.Focus()

@@ -117,11 +117,11 @@ Public Class MP3Info
                     'Write comment has long as is 28 but the 29th Byte will be zero which is important
                     MP3Writer.Write(Encoding.Default.GetBytes(Tag.Comment.PadRight(28, vbNullChar)), 0, 28)
                     MP3Writer.Write(CType(vbNullChar, Char))
-                    MP3Writer.Write(CType(Tag.Track, Byte))
+                    MP3Writer.Write(Tag.Track)
             End Select
 
             'Finally the Genre
-            MP3Writer.Write(CType(Tag.Genre, Byte))
+            MP3Writer.Write(Tag.Genre)
             MP3Writer.Flush()
 
             'Free the writer and the reader
